@@ -99,6 +99,13 @@ Module Module1
     Public Function PlaySound(<MarshalAs(UnmanagedType.LPStr)> ByVal pszSound As String, ByVal hModule As Integer, ByVal dwFlags As Integer) As Integer
     End Function
 
+    Public Sub Main()
+        LoadConfig()
+        Dim frm As New frmConf
+        frm.ShowDialog()
+        SaveConfig()
+    End Sub
+
     Public Sub LoadConfig()
         Dim val As String
         CmdPwd = "9999"
