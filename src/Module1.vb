@@ -389,7 +389,7 @@ Module Module1
             ms.Write(resBytes, 0, resSize)
             '文字列に変換
             msg = enc.GetString(ms.ToArray())
-        Loop While stream.DataAvailable Or (Not multiLines Or msg.StartsWith("-ERR")) And Not msg.EndsWith(vbCrLf) Or multiLines And Not msg.EndsWith(vbCrLf + "." + vbCrLf)
+        Loop While stream.DataAvailable Or (Not multiLines Or msg.StartsWith("-ERR")) And Not msg.EndsWith(vbCrLf) Or multiLines And Not msg.StartsWith("-ERR") And Not msg.EndsWith(vbCrLf + "." + vbCrLf)
         ms.Close()
 
         If msg.StartsWith("-ERR") Then
