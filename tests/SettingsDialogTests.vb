@@ -43,7 +43,7 @@ Public Class SettingsDialogTests
                     frm.cmdCancel.PerformClick()
                 End Sub)
         Assert.Equal({"Stand-in Camera 0", "Stand-in Camera 1", "9999", "WebCam@xxxx.xxxx.xx", "WC", "True", "8", "18", "/",
-                      "300", "検知感度(画像相違20%で反応)", "RGB許容誤差(2%)"}, seen)
+                      "300", "検知感度(画像相違20%で反応)", "RGB許容誤差(2%)"}, seen, StringComparer.Ordinal)
         Assert.Empty(Messages)
     End Sub
 
@@ -74,14 +74,14 @@ Public Class SettingsDialogTests
         Assert.Equal("pop=secret", Fukugo(IniValue("POPPassword")))
         Assert.Equal("ftp-secret", Fukugo(IniValue("FTPPassword")))
 
-        Dim shownAgain As New Dictionary(Of String, String)
+        Dim shownAgain As New List(Of String)
         RunMain(Sub(frm)
                     For Each name In Typed.Keys
-                        shownAgain(name) = Shown(Find(frm, name))
+                        shownAgain.Add(Shown(Find(frm, name)))
                     Next
                     frm.cmdOK.PerformClick()
                 End Sub)
-        Assert.Equal(Typed, shownAgain)
+        Assert.Equal(Typed.Values, shownAgain, StringComparer.Ordinal)
         Assert.True(SiyouSeigen)
         Assert.Equal("Stand-in Camera 1", IniValue("CameraDevice"))
     End Sub
