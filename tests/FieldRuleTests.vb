@@ -1,6 +1,11 @@
 Imports System.Reflection
 
 Public Class FieldRuleTests
+    ' Each test starts with no WebCamRemocon.ini.
+    Public Sub New()
+        File.Delete(IniPath)
+    End Sub
+
     Private Shared Function KeyRefused(box As TextBox, key As Char) As Boolean
         Dim e As New KeyPressEventArgs(key)
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(box, {e})

@@ -3,6 +3,11 @@ Imports System.Net.Sockets
 Imports System.Threading
 
 Public Class Module1Tests
+    ' Each test starts with no WebCamRemocon.ini.
+    Public Sub New()
+        File.Delete(IniPath)
+    End Sub
+
     Private Shared Sub FillMailAndFtp()
         LoadConfig()
         MLSmtpServer = "smtp.example" : MLToAddress = "me@example"

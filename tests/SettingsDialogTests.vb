@@ -1,4 +1,9 @@
 Public Class SettingsDialogTests
+    ' Each test starts with no WebCamRemocon.ini.
+    Public Sub New()
+        File.Delete(IniPath)
+    End Sub
+
     ' What is typed on the six tabs, by control name.
     Private Shared ReadOnly Typed As New Dictionary(Of String, String) From {
         {"cmbCamDev", "Stand-in Camera 1"}, {"txtCmdDuration", "5"}, {"txtCmdPwd", "1234"}, {"ckAutoStart", "True"},
@@ -32,7 +37,6 @@ Public Class SettingsDialogTests
 
     <Fact>
     Public Sub Start_WithoutIni_ShowsDefaultsOnAllTabs()
-        File.Delete(IniPath)
         Dim seen As New List(Of String)
         RunMain(Sub(frm)
                     seen.AddRange(frm.cmbCamDev.Items.Cast(Of String)())
@@ -49,7 +53,6 @@ Public Class SettingsDialogTests
 
     <Fact>
     Public Sub Apply_WritesTheSixTabsToTheIni_AndTheNextStartShowsThem()
-        File.Delete(IniPath)
         RunMain(Sub(frm)
                     For Each entry In Typed
                         Dim c = Find(frm, entry.Key)
@@ -88,7 +91,6 @@ Public Class SettingsDialogTests
 
     <Fact>
     Public Sub Cancel_ClosesWithTheSettingsUnchanged()
-        File.Delete(IniPath)
         Dim result As DialogResult
         RunMain(Sub(frm)
                     frm.txtCmdPwd.Text = "1234"
