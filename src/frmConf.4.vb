@@ -376,24 +376,24 @@ Partial Public Class frmConf
 
     Private Sub txtMLDayDuration_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMLDayDuration.KeyPress
 
-        ' Only characters Char.IsNumber accepts reach the box from the keyboard; pasted text is
-        ' not filtered here, which is why Validating still parses the value.
-        If Char.IsNumber(e.KeyChar) = False Then e.Handled = True
+        ' Only characters Char.IsNumber accepts, and Backspace, reach the box from the keyboard;
+        ' pasted text is not filtered here, which is why Validating still parses the value.
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then e.Handled = True
     End Sub
 
     Private Sub txtMLNightDuration_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMLNightDuration.KeyPress
 
-        If Char.IsNumber(e.KeyChar) = False Then e.Handled = True
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then e.Handled = True
     End Sub
 
     Private Sub txtMLDayStart_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMLDayStart.KeyPress
 
-        If Char.IsNumber(e.KeyChar) = False Then e.Handled = True
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then e.Handled = True
     End Sub
 
     Private Sub txtMLDayEnd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMLDayEnd.KeyPress
 
-        If Char.IsNumber(e.KeyChar) = False Then e.Handled = True
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then e.Handled = True
     End Sub
 
     Private Sub txtFTPDuration_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFTPDuration.TextChanged
@@ -402,7 +402,7 @@ Partial Public Class frmConf
 
     Private Sub txtFTPDuration_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFTPDuration.KeyPress
 
-        If Char.IsNumber(e.KeyChar) = False Then e.Handled = True
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then e.Handled = True
     End Sub
 
     Private Sub txtSaveFlDuration_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSaveFlDuration.TextChanged
@@ -411,12 +411,12 @@ Partial Public Class frmConf
 
     Private Sub txtSaveFlDuration_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSaveFlDuration.KeyPress
 
-        If Char.IsNumber(e.KeyChar) = False Then e.Handled = True
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then e.Handled = True
     End Sub
 
     Private Sub txtSaveFlSaveNissu_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSaveFlSaveNissu.KeyPress
 
-        If Char.IsNumber(e.KeyChar) = False Then e.Handled = True
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then e.Handled = True
     End Sub
 
     Private Sub txtSaveFlSaveNissu_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSaveFlSaveNissu.Validating
@@ -560,16 +560,16 @@ Partial Public Class frmConf
 
     Private Sub txtMonSleepTimeOut_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMonSleepTimeOut.KeyPress
 
-        If Char.IsNumber(e.KeyChar) = False Then e.Handled = True
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then e.Handled = True
     End Sub
 
     Private Sub txtMonDuration_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMonDuration.KeyPress
 
-        If Char.IsNumber(e.KeyChar) = False Then e.Handled = True
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then e.Handled = True
     End Sub
 
     Private Sub txtCmdDuration_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCmdDuration.KeyPress
-        If Char.IsNumber(e.KeyChar) = False Then e.Handled = True
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then e.Handled = True
     End Sub
 
     Private Sub trcMonSeido_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles trcMonSeido.Scroll
@@ -593,7 +593,7 @@ Partial Public Class frmConf
     End Sub
 
     Private Sub txtCmdPwd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCmdPwd.KeyPress
-        If Char.IsNumber(e.KeyChar) = False Then e.Handled = True
+        If Char.IsNumber(e.KeyChar) = False And e.KeyChar <> vbBack Then e.Handled = True
     End Sub
 
     Private Sub txtCmdPwd_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtCmdPwd.Validating

@@ -20,6 +20,7 @@ Public Class FieldRuleTests
                                      frm.txtFTPDuration, frm.txtMonDuration, frm.txtMonSleepTimeOut}
                         Assert.False(KeyRefused(box, "7"c), box.Name)
                         Assert.True(KeyRefused(box, "a"c), box.Name)
+                        Assert.False(KeyRefused(box, ControlChars.Back), box.Name)
                     Next
                     Assert.False(KeyRefused(frm.txtPopServer, "a"c))
                     frm.cmdCancel.PerformClick()
