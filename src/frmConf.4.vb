@@ -345,6 +345,7 @@ Partial Public Class frmConf
 
         ' Unlike InputNumCheck, too large a value is clamped to the maximum of 60 rather than
         ' reset; 0 passes and, as the message says, turns periodic sending off.
+        If Not IsNumeric(Me.txtMLDayDuration.Text) Then Me.txtMLDayDuration.Text = "0"
         If CInt(Me.txtMLDayDuration.Text) > 60 Then
             Dim MSG As Object
             MSG = "設定範囲は1分以上60分以内です。" & vbCrLf
@@ -360,6 +361,7 @@ Partial Public Class frmConf
 
     Private Sub txtMLNightDuration_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtMLNightDuration.Validating
 
+        If Not IsNumeric(Me.txtMLNightDuration.Text) Then Me.txtMLNightDuration.Text = "0"
         If CInt(Me.txtMLNightDuration.Text) > 60 Then
             Dim MSG As Object
             MSG = "設定範囲は1分以上60分以内です。" & vbCrLf
@@ -439,6 +441,7 @@ Partial Public Class frmConf
     Private Sub txtMLDayStart_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtMLDayStart.Validating
         Dim MSG As Object
         MSG = "設定範囲は0時から23時までです。" & vbCrLf
+        If Not IsNumeric(Me.txtMLDayStart.Text) Then Me.txtMLDayStart.Text = "0"
         If CInt(Me.txtMLDayStart.Text) < 0 Then
             MsgBox(MSG, MsgBoxStyle.Exclamation)
             Me.txtMLDayStart.Text = "0"
@@ -473,6 +476,7 @@ Partial Public Class frmConf
         Dim MSG As Object
         MSG = "設定範囲は0時から23時までです。" & vbCrLf
         ' End runs 1 to 24, one above start's 0 to 23, so that 24 can close a full day.
+        If Not IsNumeric(Me.txtMLDayEnd.Text) Then Me.txtMLDayEnd.Text = "0"
         If CInt(Me.txtMLDayEnd.Text) < 1 Then
             MsgBox(MSG, MsgBoxStyle.Exclamation)
             Me.txtMLDayEnd.Text = "1"

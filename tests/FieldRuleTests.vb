@@ -61,10 +61,14 @@ Public Class FieldRuleTests
                     Leave(frm.txtMLDayEnd, "25")
                     Leave(frm.txtMLDayEnd, "3")
                     showHours()
+                    Leave(frm.txtMLDayEnd, "")
+                    Leave(frm.txtMLDayStart, "")
+                    showHours()
                     frm.cmdCancel.PerformClick()
                 End Sub)
-        Assert.Equal({"17-18 night 18-17", "17-18 night 18-17"}, shown, StringComparer.Ordinal)
-        Assert.Equal({"終了時刻以上の時間は指定できません。", "設定範囲は0時から23時までです。" & vbCrLf, "開始時刻以下の時間は指定できません。"}, Messages, StringComparer.Ordinal)
+        Assert.Equal({"17-18 night 18-17", "17-18 night 18-17", "0-18 night 18-0"}, shown, StringComparer.Ordinal)
+        Dim range = "設定範囲は0時から23時までです。" & vbCrLf, notAfterStart = "開始時刻以下の時間は指定できません。"
+        Assert.Equal({"終了時刻以上の時間は指定できません。", range, notAfterStart, range, notAfterStart}, Messages, StringComparer.Ordinal)
     End Sub
 
     <Fact>
@@ -91,6 +95,9 @@ Public Class FieldRuleTests
                     Assert.Equal("60,60", frm.txtMLDayDuration.Text & "," & frm.txtMLNightDuration.Text)
                     Leave(frm.txtMLDayDuration, "0")
                     Assert.Equal("0", frm.txtMLDayDuration.Text)
+                    Leave(frm.txtMLDayDuration, "")
+                    Leave(frm.txtMLNightDuration, "")
+                    Assert.Equal("0,0", frm.txtMLDayDuration.Text & "," & frm.txtMLNightDuration.Text)
                     frm.cmdCancel.PerformClick()
                 End Sub)
         Dim clamp = "設定範囲は1分以上60分以内です。" & vbCrLf & "0を指定すると定期実行はいたしません。"
