@@ -160,94 +160,99 @@ Module Module1
             Do Until EOF(fn)
                 data = LineInput(fn)
                 values = Split(data, "=")
-                val = data.Substring(values(0).Length + 1, data.Length - values(0).Length - 1)
-                Select Case UCase(values(0))
-                    Case "COMMANDPASSWORD"
-                        CmdPwd = val
-                    Case "DEVMODE"
-                        DevMode = CBool(val)
-                    Case "CAMERADEVICE"
-                        CamDev = val
-                    Case "APPLICATIONKEY"
-                        AppKey = CStr(Fukugo(val))
-                        If UCase(AppKey) = "APPLICATION_KEY_PLACEHOLDER" Then SiyouSeigen = False Else SiyouSeigen = True
-                    Case "DEFAULTMODE"
-                        byMode = val
-                    Case "POPSERVER"
-                        MLPopServer = val
-                    Case "SMTPSERVER"
-                        MLSmtpServer = val
-                    Case "POPUSERID"
-                        MLUser = val
-                    Case "POPPASSWORD"
-                        MLPwd = CStr(Fukugo(val))
-                    Case "MAILFROMADDRESS"
-                        MLFromAddress = val
-                    Case "MAILTOADDRESS"
-                        MLToAddress = val
-                    Case "MAILSUBJECTPREFIX"
-                        MLSubjectPrefix = val
-                    Case "MAILPOPPRELOGON"
-                        MLPreLogin = CBool(val)
-                    Case "MAILFILENAME"
-                        MLFileName = val
-                    Case "MAILIMAGETYPE"
-                        MLImageType = val
-                    Case "MAILDAYSTARTTIME"
-                        MLDayStartTime = CInt(val)
-                    Case "MAILDAYENDTIME"
-                        MLDayEndTime = CInt(val)
-                    Case "MAILDAYDURATION"
-                        MLDayDuration = CInt(val)
-                    Case "MAILNIGHTDURATION"
-                        MLNightDuration = CInt(val)
-                    Case "SAVEFILEIMAGETYPE"
-                        SaveFlImageType = val
-                    Case "SAVEFILEDURATION"
-                        SaveFlDuration = CInt(val)
-                    Case "SAVEFILENISSU"
-                        SaveFlSaveNissu = CInt(val)
-                    Case "SAVEFILEPATH"
-                        SaveFlPath = val
-                    Case "SAVEFILEPREFIX"
-                        SaveFlPrefix = val
-                    Case "FTPIMAGETYPE"
-                        FTPImageType = val
-                    Case "FTPSERVER"
-                        FTPServer = val
-                    Case "FTPUSERID"
-                        FTPUser = val
-                    Case "FTPPASSWORD"
-                        FTPPwd = CStr(Fukugo(val))
-                    Case "FTPDIRECTORY"
-                        FTPDirectory = val
-                    Case "FTPFILENAME"
-                        FTPFileName = val
-                    Case "FTPDURATION"
-                        FTPDuration = CInt(val)
-                    Case "CMDDURATION"
-                        CmdDuration = CInt(val)
-                    Case "CAMMINDIFF", "CAMERAMINIMAMDIFF"
-                        CamMinDiff = CSng(val)
-                    Case "MONACTIONTYPE"
-                        MonActionType = val
-                    Case "MONDURATION"
-                        MonDuration = CInt(val)
-                    Case "MONSLEEPTIMEOUT"
-                        MonSleepTimeOut = CInt(val)
-                    Case "MONSEIDO"
-                        MonSeido = CInt(val)
-                    Case "MONPLAYWAV"
-                        MonPlayWav = CBool(val)
-                    Case "MONWAVFILE"
-                        MonWavFile = val
-                    Case "ACTIVATE"
-                        ActActivate = CBool(val)
-                    Case "AUTOSTART"
-                        AutoStart = CBool(val)
-                    Case "RGBKYOYOUGOSA"
-                        RGBKyoyouGosa = CInt(val)
-                End Select
+                ' A line without "=" or with a value of the wrong type is skipped, and the rest
+                ' are still read.
+                Try
+                    val = data.Substring(values(0).Length + 1, data.Length - values(0).Length - 1)
+                    Select Case UCase(values(0))
+                        Case "COMMANDPASSWORD"
+                            CmdPwd = val
+                        Case "DEVMODE"
+                            DevMode = CBool(val)
+                        Case "CAMERADEVICE"
+                            CamDev = val
+                        Case "APPLICATIONKEY"
+                            AppKey = CStr(Fukugo(val))
+                            If UCase(AppKey) = "APPLICATION_KEY_PLACEHOLDER" Then SiyouSeigen = False Else SiyouSeigen = True
+                        Case "DEFAULTMODE"
+                            byMode = val
+                        Case "POPSERVER"
+                            MLPopServer = val
+                        Case "SMTPSERVER"
+                            MLSmtpServer = val
+                        Case "POPUSERID"
+                            MLUser = val
+                        Case "POPPASSWORD"
+                            MLPwd = CStr(Fukugo(val))
+                        Case "MAILFROMADDRESS"
+                            MLFromAddress = val
+                        Case "MAILTOADDRESS"
+                            MLToAddress = val
+                        Case "MAILSUBJECTPREFIX"
+                            MLSubjectPrefix = val
+                        Case "MAILPOPPRELOGON"
+                            MLPreLogin = CBool(val)
+                        Case "MAILFILENAME"
+                            MLFileName = val
+                        Case "MAILIMAGETYPE"
+                            MLImageType = val
+                        Case "MAILDAYSTARTTIME"
+                            MLDayStartTime = CInt(val)
+                        Case "MAILDAYENDTIME"
+                            MLDayEndTime = CInt(val)
+                        Case "MAILDAYDURATION"
+                            MLDayDuration = CInt(val)
+                        Case "MAILNIGHTDURATION"
+                            MLNightDuration = CInt(val)
+                        Case "SAVEFILEIMAGETYPE"
+                            SaveFlImageType = val
+                        Case "SAVEFILEDURATION"
+                            SaveFlDuration = CInt(val)
+                        Case "SAVEFILENISSU"
+                            SaveFlSaveNissu = CInt(val)
+                        Case "SAVEFILEPATH"
+                            SaveFlPath = val
+                        Case "SAVEFILEPREFIX"
+                            SaveFlPrefix = val
+                        Case "FTPIMAGETYPE"
+                            FTPImageType = val
+                        Case "FTPSERVER"
+                            FTPServer = val
+                        Case "FTPUSERID"
+                            FTPUser = val
+                        Case "FTPPASSWORD"
+                            FTPPwd = CStr(Fukugo(val))
+                        Case "FTPDIRECTORY"
+                            FTPDirectory = val
+                        Case "FTPFILENAME"
+                            FTPFileName = val
+                        Case "FTPDURATION"
+                            FTPDuration = CInt(val)
+                        Case "CMDDURATION"
+                            CmdDuration = CInt(val)
+                        Case "CAMMINDIFF", "CAMERAMINIMAMDIFF"
+                            CamMinDiff = CSng(val)
+                        Case "MONACTIONTYPE"
+                            MonActionType = val
+                        Case "MONDURATION"
+                            MonDuration = CInt(val)
+                        Case "MONSLEEPTIMEOUT"
+                            MonSleepTimeOut = CInt(val)
+                        Case "MONSEIDO"
+                            MonSeido = CInt(val)
+                        Case "MONPLAYWAV"
+                            MonPlayWav = CBool(val)
+                        Case "MONWAVFILE"
+                            MonWavFile = val
+                        Case "ACTIVATE"
+                            ActActivate = CBool(val)
+                        Case "AUTOSTART"
+                            AutoStart = CBool(val)
+                        Case "RGBKYOYOUGOSA"
+                            RGBKyoyouGosa = CInt(val)
+                    End Select
+                Catch ex As Exception
+                End Try
             Loop
             Dim fn1(0) As Integer
             fn1(0) = fn
