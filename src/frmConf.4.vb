@@ -533,15 +533,15 @@ Partial Public Class frmConf
     Private Function InputNumCheck(ByVal iValue As String, ByVal iMin As Integer, ByVal iMax As Integer, ByVal FieldName As String, ByVal MSG As String)
 
         Dim WKCnt As Integer
+        If MSG = "" Then
+            MSG = FieldName & "の設定範囲は" & iMin & "～" & iMax & "までです。"
+        End If
         Try
 
             WKCnt = CInt(iValue)
             ' Both bounds are inclusive, so iMin and iMax themselves pass without a message.
             If WKCnt < iMin Or WKCnt > iMax Then
                 WKCnt = iMin
-                If MSG = "" Then
-                    MSG = FieldName & "の設定範囲は" & iMin & "～" & iMax & "までです。"
-                End If
                 MsgBox(MSG, MsgBoxStyle.Exclamation)
             End If
 
