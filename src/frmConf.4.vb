@@ -626,9 +626,10 @@ Partial Public Class frmConf
     Private Sub cmdPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPlay.Click
         Dim Wavretrun As Integer
 
-        ' Any failure while playing is reported as a missing WAV file.
+        ' Any failure while playing, thrown or returned as 0, is reported as a missing WAV file.
         Try
             Wavretrun = PlaySound(Me.txtMonWavFile.Text, 0, 1)
+            If Wavretrun = 0 Then Throw New ApplicationException("PlaySound failed")
         Catch
             Dim MSG As String
             MSG = "Wavファイルを指定してください"
