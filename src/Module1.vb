@@ -390,6 +390,8 @@ Module Module1
         Do
             '受信
             resSize = stream.Read(resBytes, 0, resBytes.Length)
+            '切断されたら、それ以上は届かない
+            If resSize = 0 Then Throw New ApplicationException("Connection closed")
             '受信したデータを蓄積
             ms.Write(resBytes, 0, resSize)
             '文字列に変換

@@ -37,7 +37,8 @@ Public Class Module1Tests
     End Sub
 
     ' Serves one client on 127.0.0.1: reads its command, answers with the given parts, and returns the command.
-    Private Shared Function WithPopServer(answers As String(), client As Action(Of NetworkStream)) As String
+    ' It then waits for the client to close, or with hangUp closes first.
+    Private Shared Function WithPopServer(answers As String(), client As Action(Of NetworkStream), Optional hangUp As Boolean = False) As String
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
         listener.Start()
         Dim heard As String = Nothing
@@ -51,7 +52,7 @@ Public Class Module1Tests
                         Dim bytes = Text.Encoding.ASCII.GetBytes(part)
                         stream.Write(bytes, 0, bytes.Length)
                     Next
-                    stream.Read(buffer, 0, buffer.Length)
+                    If Not hangUp Then stream.Read(buffer, 0, buffer.Length)
                 End Using
             End Sub)
         server.Start()
@@ -95,6 +96,17 @@ Public Class Module1Tests
                           PopSendData(stream, "RETR 9" & vbCrLf)
                           Assert.Throws(Of ApplicationException)(Function() ReceiveData(stream, multiLines))
                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReceiveData_ThrowsWhenTheServerHangsUpMidAnswer()
+        WithPopServer({"+OK 2 messages" & vbCrLf & "1 120" & vbCrLf},
+                      Sub(stream)
+                          PopSendData(stream, "LIST" & vbCrLf)
+                          Dim reading = Task.Run(Function() ReceiveData(stream, True))
+                          Assert.Equal(0, Task.WaitAny({reading}, 5000))
+                          Assert.IsType(Of ApplicationException)(reading.Exception.InnerException)
+                      End Sub, hangUp:=True)
     End Sub
 
     <Fact>
