@@ -1,6 +1,8 @@
 Partial Class frmConf
     Inherits System.Windows.Forms.Form
 
+#Region "Designer Generated Code"
+
 	Friend WithEvents rdoMonActMail As System.Windows.Forms.RadioButton
     Friend WithEvents txtMonSleepTimeOut As System.Windows.Forms.TextBox
     Friend WithEvents trcMonSeido As System.Windows.Forms.TrackBar
@@ -21,4 +23,7 @@ Partial Class frmConf
     Friend WithEvents txtMonWavFile As System.Windows.Forms.TextBox
     Friend WithEvents cmdPlay As System.Windows.Forms.Button
     Friend WithEvents Button3 As System.Windows.Forms.Button
+
+#End Region
+
 End Class

@@ -1,8 +1,0 @@
-Partial Public Class frmConf
-    Inherits System.Windows.Forms.Form
-
-#Region "Designer Generated Code"
-
-#End Region
-
-End Class
