@@ -18,11 +18,11 @@ Partial Class frmConf
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents txtCmdPwd As System.Windows.Forms.TextBox
     Friend WithEvents ckSound As System.Windows.Forms.CheckBox
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents cmdBrowseMonWavFile As System.Windows.Forms.Button
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents txtMonWavFile As System.Windows.Forms.TextBox
     Friend WithEvents cmdPlay As System.Windows.Forms.Button
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents cmdRecorder As System.Windows.Forms.Button
 
 #End Region
 

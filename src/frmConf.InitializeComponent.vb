@@ -39,7 +39,7 @@ Partial Public Class frmConf
 		Me.rdoFILE_GIF = New System.Windows.Forms.RadioButton
 		Me.rdoFILE_JPG = New System.Windows.Forms.RadioButton
 		Me.rdoFILE_BMP = New System.Windows.Forms.RadioButton
-		Me.Button1 = New System.Windows.Forms.Button
+		Me.cmdBrowseSaveFlPath = New System.Windows.Forms.Button
 		Me.Label1 = New System.Windows.Forms.Label
 		Me.txtSaveFlPath = New System.Windows.Forms.TextBox
 		Me.Label9 = New System.Windows.Forms.Label
@@ -90,9 +90,9 @@ Partial Public Class frmConf
 		Me.Label21 = New System.Windows.Forms.Label
 		Me.Label22 = New System.Windows.Forms.Label
 		Me.tabMonitor = New System.Windows.Forms.TabPage
-		Me.Button3 = New System.Windows.Forms.Button
+		Me.cmdRecorder = New System.Windows.Forms.Button
 		Me.cmdPlay = New System.Windows.Forms.Button
-		Me.Button2 = New System.Windows.Forms.Button
+		Me.cmdBrowseMonWavFile = New System.Windows.Forms.Button
 		Me.txtMonWavFile = New System.Windows.Forms.TextBox
 		Me.ckSound = New System.Windows.Forms.CheckBox
 		Me.Label16 = New System.Windows.Forms.Label
@@ -387,7 +387,7 @@ Partial Public Class frmConf
 		Me.tabSaveFile.Controls.Add(Me.rdoFILE_GIF)
 		Me.tabSaveFile.Controls.Add(Me.rdoFILE_JPG)
 		Me.tabSaveFile.Controls.Add(Me.rdoFILE_BMP)
-		Me.tabSaveFile.Controls.Add(Me.Button1)
+		Me.tabSaveFile.Controls.Add(Me.cmdBrowseSaveFlPath)
 		Me.tabSaveFile.Controls.Add(Me.Label1)
 		Me.tabSaveFile.Controls.Add(Me.txtSaveFlPath)
 		Me.tabSaveFile.Controls.Add(Me.Label9)
@@ -454,13 +454,13 @@ Partial Public Class frmConf
 		Me.rdoFILE_BMP.TabStop = True
 		Me.rdoFILE_BMP.Text = "BMP"
 		'
-		'Button1
+		'cmdBrowseSaveFlPath
 		'
-		Me.Button1.Location = New System.Drawing.Point(320, 32)
-		Me.Button1.Name = "Button1"
-		Me.Button1.Size = New System.Drawing.Size(56, 23)
-		Me.Button1.TabIndex = 2
-		Me.Button1.Text = "参照"
+		Me.cmdBrowseSaveFlPath.Location = New System.Drawing.Point(320, 32)
+		Me.cmdBrowseSaveFlPath.Name = "cmdBrowseSaveFlPath"
+		Me.cmdBrowseSaveFlPath.Size = New System.Drawing.Size(56, 23)
+		Me.cmdBrowseSaveFlPath.TabIndex = 2
+		Me.cmdBrowseSaveFlPath.Text = "参照"
 		'
 		'Label1
 		'
@@ -941,9 +941,9 @@ Partial Public Class frmConf
 		'
 		'tabMonitor
 		'
-		Me.tabMonitor.Controls.Add(Me.Button3)
+		Me.tabMonitor.Controls.Add(Me.cmdRecorder)
 		Me.tabMonitor.Controls.Add(Me.cmdPlay)
-		Me.tabMonitor.Controls.Add(Me.Button2)
+		Me.tabMonitor.Controls.Add(Me.cmdBrowseMonWavFile)
 		Me.tabMonitor.Controls.Add(Me.txtMonWavFile)
 		Me.tabMonitor.Controls.Add(Me.ckSound)
 		Me.tabMonitor.Controls.Add(Me.Label16)
@@ -969,13 +969,13 @@ Partial Public Class frmConf
 		Me.tabMonitor.TabIndex = 3
 		Me.tabMonitor.Text = "監視設定"
 		'
-		'Button3
+		'cmdRecorder
 		'
-		Me.Button3.Location = New System.Drawing.Point(248, 168)
-		Me.Button3.Name = "Button3"
-		Me.Button3.Size = New System.Drawing.Size(96, 24)
-		Me.Button3.TabIndex = 75
-		Me.Button3.Text = "レコーダーの起動"
+		Me.cmdRecorder.Location = New System.Drawing.Point(248, 168)
+		Me.cmdRecorder.Name = "cmdRecorder"
+		Me.cmdRecorder.Size = New System.Drawing.Size(96, 24)
+		Me.cmdRecorder.TabIndex = 75
+		Me.cmdRecorder.Text = "レコーダーの起動"
 		'
 		'cmdPlay
 		'
@@ -985,13 +985,13 @@ Partial Public Class frmConf
 		Me.cmdPlay.TabIndex = 74
 		Me.cmdPlay.Text = "再生"
 		'
-		'Button2
+		'cmdBrowseMonWavFile
 		'
-		Me.Button2.Location = New System.Drawing.Point(352, 144)
-		Me.Button2.Name = "Button2"
-		Me.Button2.Size = New System.Drawing.Size(40, 23)
-		Me.Button2.TabIndex = 73
-		Me.Button2.Text = "参照"
+		Me.cmdBrowseMonWavFile.Location = New System.Drawing.Point(352, 144)
+		Me.cmdBrowseMonWavFile.Name = "cmdBrowseMonWavFile"
+		Me.cmdBrowseMonWavFile.Size = New System.Drawing.Size(40, 23)
+		Me.cmdBrowseMonWavFile.TabIndex = 73
+		Me.cmdBrowseMonWavFile.Text = "参照"
 		'
 		'txtMonWavFile
 		'

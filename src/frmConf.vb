@@ -43,7 +43,7 @@ Partial Public Class frmConf
 	Friend WithEvents Label24 As System.Windows.Forms.Label
 	Friend WithEvents Label26 As System.Windows.Forms.Label
 	Friend WithEvents Label27 As System.Windows.Forms.Label
-	Friend WithEvents Button1 As System.Windows.Forms.Button
+	Friend WithEvents cmdBrowseSaveFlPath As System.Windows.Forms.Button
 	Friend WithEvents Label1 As System.Windows.Forms.Label
 	Friend WithEvents Label13 As System.Windows.Forms.Label
 	Friend WithEvents Label28 As System.Windows.Forms.Label

@@ -111,10 +111,10 @@ Public Class SettingsDialogTests
         RunMain(Sub(frm)
                     frm.TabControl1.SelectedTab = frm.tabSaveFile
                     frm.FolderBrowserDialog1.SelectedPath = folder
-                    frm.Button1.PerformClick()
+                    frm.cmdBrowseSaveFlPath.PerformClick()
                     frm.TabControl1.SelectedTab = frm.tabMonitor
                     frm.OpenFileDialog1.FileName = wav
-                    frm.Button2.PerformClick()
+                    frm.cmdBrowseMonWavFile.PerformClick()
                     Assert.Equal(folder, frm.txtSaveFlPath.Text)
                     Assert.Equal(wav, frm.txtMonWavFile.Text)
                     frm.cmdCancel.PerformClick()
@@ -128,7 +128,7 @@ Public Class SettingsDialogTests
                     frm.txtSaveFlPath.Text = "/kept"
                     frm.FolderBrowserDialog1.SelectedPath = Path.GetTempPath()
                     AcceptDialogs = False
-                    frm.Button1.PerformClick()
+                    frm.cmdBrowseSaveFlPath.PerformClick()
                     Assert.Equal("/kept", frm.txtSaveFlPath.Text)
                     frm.cmdCancel.PerformClick()
                 End Sub)
@@ -141,7 +141,7 @@ Public Class SettingsDialogTests
         RunMain(Sub(frm)
                     frm.txtMonWavFile.Text = wav
                     frm.cmdPlay.PerformClick()
-                    frm.Button3.PerformClick()
+                    frm.cmdRecorder.PerformClick()
                     frm.cmdCancel.PerformClick()
                 End Sub)
         Assert.Empty(Messages)
