@@ -125,15 +125,15 @@ Module Module1
         CmdDuration = 1
         MLImageType = "BMP"
         MLFileName = "WebCam"
-        MLDayStartTime = "8"
-        MLDayEndTime = "18"
-        MLDayDuration = "30"
-        MLNightDuration = "60"
+        MLDayStartTime = 8
+        MLDayEndTime = 18
+        MLDayDuration = 30
+        MLNightDuration = 60
 
         SaveFlImageType = "BMP"
         SaveFlPrefix = "WC"
-        SaveFlDuration = "15"
-        SaveFlSaveNissu = "3"
+        SaveFlDuration = 15
+        SaveFlSaveNissu = 3
         SaveFlPath = System.Windows.Forms.Application.StartupPath
 
         FTPImageType = "BMP"
@@ -142,7 +142,7 @@ Module Module1
         FTPPwd = ""
         FTPDirectory = "/"
         FTPFileName = "WebCam"
-        FTPDuration = "10"
+        FTPDuration = 10
 
         MonDuration = 3
         MonActionType = "SAVEFL"
@@ -254,9 +254,7 @@ Module Module1
                 Catch ex As Exception
                 End Try
             Loop
-            Dim fn1(0) As Integer
-            fn1(0) = fn
-            FileClose(fn1)
+            FileClose(fn)
         Catch ex As Exception
         End Try
     End Sub
@@ -296,19 +294,17 @@ Module Module1
         PrintField(fn, "FTPDuration", CStr(FTPDuration))
         PrintField(fn, "CMDDuration", CStr(CmdDuration))
         PrintField(fn, "CameraMinimamDiff", CStr(CamMinDiff))
-        PrintField(fn, "MonActionType", CStr(MonActionType))
+        PrintField(fn, "MonActionType", MonActionType)
         PrintField(fn, "MonDuration", CStr(MonDuration))
         PrintField(fn, "MonSleepTimeOut", CStr(MonSleepTimeOut))
         PrintField(fn, "MonSeido", CStr(MonSeido))
         PrintField(fn, "MonPlayWav", CStr(MonPlayWav))
-        PrintField(fn, "MonWavFile", CStr(MonWavFile))
+        PrintField(fn, "MonWavFile", MonWavFile)
         PrintField(fn, "RGBKyoyouGosa", CStr(RGBKyoyouGosa))
         PrintField(fn, "Activate", CStr(ActActivate))
         PrintField(fn, "AutoStart", CStr(AutoStart))
         PrintField(fn, "DevMode", CStr(DevMode))
-        Dim fn1(0) As Integer
-        fn1(0) = fn
-        FileClose(fn1)
+        FileClose(fn)
     End Sub
 
     Public Sub PrintField(ByVal fn As Integer, ByVal fldName As String, ByVal fldData As String)
@@ -438,9 +434,7 @@ Module Module1
         Dim fn As Integer = FreeFile()
         FileOpen(fn, System.Windows.Forms.Application.StartupPath + "\WebCamlog1.txt", OpenMode.Append)
         PrintLine(fn, MSG)
-        Dim fn1(0) As Integer
-        fn1(0) = fn
-        FileClose(fn1)
+        FileClose(fn)
     End Sub
 
     Function PathCheck(ByVal path As String)
