@@ -624,20 +624,14 @@ Partial Public Class frmConf
     End Sub
 
     Private Sub cmdPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPlay.Click
-        Dim Wavretrun As Integer
-
         ' Any failure while playing, thrown or returned as 0, is reported as a missing WAV file.
         Try
-            Wavretrun = PlaySound(Me.txtMonWavFile.Text, 0, 1)
-            If Wavretrun = 0 Then Throw New ApplicationException("PlaySound failed")
+            If PlaySound(Me.txtMonWavFile.Text, 0, SND_ASYNC) = 0 Then Throw New ApplicationException("PlaySound failed")
         Catch
             Dim MSG As String
             MSG = "Wavファイルを指定してください"
             MsgBox(MSG, MsgBoxStyle.Exclamation, AppTitle)
-            Exit Sub
         End Try
-
-        Exit Sub
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRecorder.Click
