@@ -330,7 +330,7 @@ Partial Public Class frmConf
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseSaveFlPath.Click
+    Private Sub cmdBrowseSaveFlPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseSaveFlPath.Click
 
         Dim RST As DialogResult
         RST = Me.FolderBrowserDialog1.ShowDialog()
@@ -612,7 +612,7 @@ Partial Public Class frmConf
         End If
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseMonWavFile.Click
+    Private Sub cmdBrowseMonWavFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowseMonWavFile.Click
         Dim RST As DialogResult
         Me.OpenFileDialog1.Filter = "*.wav|*.wav"
 
@@ -634,7 +634,7 @@ Partial Public Class frmConf
         End Try
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRecorder.Click
+    Private Sub cmdRecorder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRecorder.Click
         Call Shell("sndrec32.exe", AppWinStyle.NormalFocus)
     End Sub
 End Class
