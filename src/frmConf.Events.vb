@@ -6,8 +6,6 @@ Partial Public Class frmConf
 
     Private Sub frmConf_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Fields are filled before the device list so the stored camera name shows in the combo
-        ' even when no driver reports a matching name.
         Call SetDialogField()
 
         Call LoadDeviceList(CamDev)
