@@ -249,10 +249,11 @@ Partial Public Class frmConf
                 ret = capGetDriverDescriptionA(CShort(Cnt), strName, 100, strVer, 100)
 
                 If ret = True Then
-                    Me.cmbCamDev.Items.Add(Split(strName, vbNullChar)(0).Trim)
                     ' The driver writes a NUL-terminated name into the padded buffer, so the text
                     ' before the first NUL, trimmed, is both listed and compared with the stored name.
-                    If CamDev = Split(strName, vbNullChar)(0).Trim Then
+                    Dim strDevName As String = Split(strName, vbNullChar)(0).Trim
+                    Me.cmbCamDev.Items.Add(strDevName)
+                    If CamDev = strDevName Then
                         Me.cmbCamDev.Text = CamDev
                     End If
                 End If
